@@ -47,7 +47,7 @@ Public Class MainForm
     Private Const HWND_NOTOPMOST = -2
     Private Const HWND_NOT = 0
 
-    Private Declare Function FindWindow Lib "user32" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
+    Private Declare Function FindWindow Lib "user32" Alias "FindWindowA" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpClassName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpWindowName As String) As IntPtr
     Private Declare Function SetWindowPos Lib "user32" Alias "SetWindowPos" (ByVal hWnd As IntPtr, ByVal hWndInsertAfter As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Boolean
     Public Declare Function SetActiveWindow Lib "user32" Alias "SetActiveWindow" (ByVal hWnd As IntPtr) As IntPtr
 
@@ -795,6 +795,10 @@ Public Class MainForm
     End Sub
 
     Private Sub cmd3D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd3D.Click
+        insertAcadBlock("3D")
+    End Sub
+
+    Private Sub PlacePartToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlacePartToolStripMenuItem.Click
         insertAcadBlock("3D")
     End Sub
 
