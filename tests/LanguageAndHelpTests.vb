@@ -1,32 +1,31 @@
 ''' <summary>The Sprache menu's languages and the Hilfe menu's two help windows.</summary>
 Public Class LanguageAndHelpTests
 
-    Private Shared Sub SelectTopNodeAndPlace()
-        Main.TreeView1.SelectedNode = Main.TreeView1.Nodes(0)
-        Main.cmd3D.PerformClick()
-    End Sub
+    ''' <summary>
+    ''' Clicks the language's menu item, checks the labels of the main and settings forms, and returns
+    ''' the messages of placing the top node, which is no part.
+    ''' </summary>
+    Private Shared Function SwitchLanguage(ByVal languageItem As Func(Of ToolStripMenuItem), ByVal mainLabels As String(), ByVal settingsLabels As String()) As List(Of String)
+        Return Messages(Sub()
+                            languageItem().PerformClick()
+                            Assert.Equal(mainLabels, {Main.ToolStripMenuItem1.Text, Main.FileToolStripMenuItem.Text, Main.HelpToolStripMenuItem.Text, Main.cmdSettings.Text, Main.GroupBox1.Text})
+                            Assert.Equal(settingsLabels, {Settings.Text, Settings.Label1.Text, Settings.cmdSearchViewer.Text})
+                            Main.TreeView1.SelectedNode = Main.TreeView1.Nodes(0)
+                            Main.cmd3D.PerformClick()
+                        End Sub)
+    End Function
 
     <Fact>
     Sub EnglishRelabelsTheFormsAndMessagesAndDeutschTurnsThemBack()
         StartProgram()
         Assert.Equal({"Attention: no unique part selected !" & vbCr & vbCr & "You must select a node of the lowest level of the tree (dimensions) !"},
-                     Messages(Sub()
-                                  Main.EnglishToolStripMenuItem.PerformClick()
-                                  Assert.Equal({"Language", "File", "Help", "Settings", "Export geometry"},
-                                               {Main.ToolStripMenuItem1.Text, Main.FileToolStripMenuItem.Text, Main.HelpToolStripMenuItem.Text, Main.cmdSettings.Text, Main.GroupBox1.Text})
-                                  Assert.Equal({"Settings", "Textheight for block attributes", "browse"},
-                                               {Settings.Text, Settings.Label1.Text, Settings.cmdSearchViewer.Text})
-                                  SelectTopNodeAndPlace()
-                              End Sub))
+                     SwitchLanguage(Function() Main.EnglishToolStripMenuItem,
+                                    {"Language", "File", "Help", "Settings", "Export geometry"},
+                                    {"Settings", "Textheight for block attributes", "browse"}))
         Assert.Equal({"Achtung:  es wurde kein eindeutiges Teil ausgewählt !" & vbCr & vbCr & "Dazu muß im Baum immer ein Knoten der untersten Ebene (Abmessungen) gewählt werden !"},
-                     Messages(Sub()
-                                  Main.DeutschToolStripMenuItem.PerformClick()
-                                  Assert.Equal({"Sprache", "Datei", "Hilfe", "Einstellungen", "Geometrie exportieren"},
-                                               {Main.ToolStripMenuItem1.Text, Main.FileToolStripMenuItem.Text, Main.HelpToolStripMenuItem.Text, Main.cmdSettings.Text, Main.GroupBox1.Text})
-                                  Assert.Equal({"Allgemeine Einstellungen", "Texthöhe für Blockattribute", "suchen"},
-                                               {Settings.Text, Settings.Label1.Text, Settings.cmdSearchViewer.Text})
-                                  SelectTopNodeAndPlace()
-                              End Sub))
+                     SwitchLanguage(Function() Main.DeutschToolStripMenuItem,
+                                    {"Sprache", "Datei", "Hilfe", "Einstellungen", "Geometrie exportieren"},
+                                    {"Allgemeine Einstellungen", "Texthöhe für Blockattribute", "suchen"}))
     End Sub
 
     <Fact>
