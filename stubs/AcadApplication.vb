@@ -3,7 +3,8 @@ Imports System.Runtime.InteropServices
 
 ''' <summary>
 ''' Plain stand-in for a running AutoCAD, so that MainForm's calls run off Windows: an open drawing
-''' with three line types, LoadDVB that fails when no file is there, as AutoCAD does, and RunMacro,
+''' with three line types, LoadDVB that fails when no file is there, as AutoCAD does (it opens the
+''' file, since Mono's File.Exists misses relative paths written with "\"), and RunMacro,
 ''' which reports the macro and the DVB file it came from on standard output.
 ''' </summary>
 <ProgId("AutoCAD.Application")>
@@ -16,9 +17,7 @@ Public Class AcadApplication
     Public ReadOnly Property ActiveDocument As New AcadDocument
 
     Public Sub LoadDVB(ByVal path As String)
-        If Not File.Exists(path) Then
-            Throw New FileNotFoundException("DVB file not found: " & path)
-        End If
+        File.OpenRead(path).Dispose()
         loadedDVB = path
     End Sub
 

@@ -55,6 +55,14 @@ Public Class PlacementTests
     End Sub
 
     <Fact>
+    Sub PlacingWithTheDvbFileOnlyInTempRunsTheMacroFromThere()
+        StartProgram()
+        IO.File.WriteAllText(TempDvbCopy, "")
+        Assert.Empty(Place("AutoCAD.Application", Sub() Main.cmd3D.PerformClick()))
+        Assert.Equal("RunMacro Modul1.Start from c:\Temp\TelrovoAcadImport_64.dvb" & Environment.NewLine, Output)
+    End Sub
+
+    <Fact>
     Sub PlacingWithMicroStationSendsTheMacroKeyin()
         StartProgram()
         Assert.Empty(Place("MicrostationDGN.Application", Sub() Main.cmdBack.PerformClick()))

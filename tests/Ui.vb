@@ -11,6 +11,8 @@ Imports System.Threading
 Module Ui
 
     Public Const SelectionFile As String = "C:/Temp/TelrovoSelection.txt"
+    ''' <summary>The copy of the AutoCAD macro that the code looks for in its lowercase c:\Temp.</summary>
+    Public Const TempDvbCopy As String = "c:/Temp/TelrovoAcadImport_64.dvb"
     Public ReadOnly AppPath As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
     ''' <summary>What the code, the CAD stand-ins included, wrote to standard output in the last Messages call.</summary>
     Public Output As String
@@ -49,12 +51,13 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Closes the program's forms, removes what earlier tests left beside it and in C:\Temp, no
-    ''' CAD program runs, and the main form starts as the program starts it. Returns the start's messages.
+    ''' Closes the program's forms, removes what earlier tests left beside it, in C:\Temp and in c:\Temp,
+    ''' no CAD program runs, and the main form starts as the program starts it. Returns the start's messages.
     ''' </summary>
     Function StartProgram() As List(Of String)
         Environment.SetEnvironmentVariable("RUNNING_PROGIDS", Nothing)
         IO.File.Delete(SelectionFile)
+        IO.File.Delete(TempDvbCopy)
         For Each folder In {"PIC", "DWF"}
             If IO.Directory.Exists(IO.Path.Combine(AppPath, folder)) Then
                 IO.Directory.Delete(IO.Path.Combine(AppPath, folder), True)
@@ -84,6 +87,7 @@ Module Ui
     Private Sub StartFormThread()
         Environment.CurrentDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "MisaVio.Tests." & Process.GetCurrentProcess().Id)).FullName
         IO.Directory.CreateDirectory("C:/Temp")
+        IO.Directory.CreateDirectory("c:/Temp")
         Dim ready As New ManualResetEvent(False)
         Dim formThread As New Thread(
             Sub()
