@@ -105,7 +105,15 @@ Public Class MainForm
         ' under the wrong parent.
         TreeView1.Nodes.Clear()
 
-        InitializeTreeView(fs)
+        Try
+            InitializeTreeView(fs)
+        Catch ex As Exception
+            If strLanguage = "ENGLISH" Then
+                MsgBox("Error: " + ex.Message)
+            Else
+                MsgBox("Fehler: " + ex.Message)
+            End If
+        End Try
         fs.Close()
 
         ToolStripTextBox1.Text = fs.Name
@@ -312,12 +320,14 @@ Public Class MainForm
             If Not sr Is Nothing Then
                 sr.Dispose()
             End If
+            TreeView1.EndUpdate()
         End Try
 
-        TreeView1.EndUpdate()
-        ' This requires at least one e010 line; with an empty tree, TopNode is Nothing.
-        TreeView1.TopNode.Expand()
-        TreeView1.SelectedNode = TreeView1.TopNode
+        ' Without an e010 line the tree stays empty, and TopNode is Nothing.
+        If Not TreeView1.TopNode Is Nothing Then
+            TreeView1.TopNode.Expand()
+            TreeView1.SelectedNode = TreeView1.TopNode
+        End If
 
     End Sub
 
@@ -445,9 +455,8 @@ Public Class MainForm
                 End If
             End If
             If flagFound Then
-                ' The FileStream constructor with only a FileMode opens for read and write. A
-                ' write-protected catalogue therefore fails here, and the Catch shows the message.
-                fs = New System.IO.FileStream(strFile, IO.FileMode.Open)
+                ' The catalogue is only read, so a write-protected file loads too.
+                fs = New System.IO.FileStream(strFile, IO.FileMode.Open, IO.FileAccess.Read)
                 ToolStripTextBox1.Text = strFile
 
                 InitializeTreeView(fs)
@@ -486,24 +495,27 @@ Public Class MainForm
             flagAcad = False
         End Try
 
-        ' Each of the three attempts runs regardless of the one before, and it sets flagAcad from
-        ' its own outcome only. Versions 18 and the version-less name are tried only when the 19
-        ' attempt failed.
-        Try
-            AcadApp = GetObject(, "AutoCAD.Application.20")
-            ThisDrawing = AcadApp.ActiveDocument
-            flagAcad = True
-        Catch ex As Exception
-            flagAcad = False
-        End Try
+        ' Each further attempt runs only when every attempt before it failed, so the first
+        ' version that connects is kept.
+        If flagAcad = False Then
+            Try
+                AcadApp = GetObject(, "AutoCAD.Application.20")
+                ThisDrawing = AcadApp.ActiveDocument
+                flagAcad = True
+            Catch ex As Exception
+                flagAcad = False
+            End Try
+        End If
 
-        Try
-            AcadApp = GetObject(, "AutoCAD.Application.19")
-            ThisDrawing = AcadApp.ActiveDocument
-            flagAcad = True
-        Catch ex As Exception
-            flagAcad = False
-        End Try
+        If flagAcad = False Then
+            Try
+                AcadApp = GetObject(, "AutoCAD.Application.19")
+                ThisDrawing = AcadApp.ActiveDocument
+                flagAcad = True
+            Catch ex As Exception
+                flagAcad = False
+            End Try
+        End If
 
         If flagAcad = False Then
             Try
@@ -645,12 +657,12 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Only level-3 nodes, the e700 entries, identify a part. A node must be selected, because
-    ''' SelectedNode is read before the level check.
+    ''' Only level-3 nodes, the e700 entries, identify a part. With no node selected, as after
+    ''' File > Close, no part is selected either.
     ''' </summary>
     Public Function CheckTreeNode() As Boolean
 
-        If TreeView1.SelectedNode.Level = 3 Then
+        If Not TreeView1.SelectedNode Is Nothing AndAlso TreeView1.SelectedNode.Level = 3 Then
             str700 = TreeView1.SelectedNode.Text
             strBname = TreeView1.SelectedNode.ToolTipText
             str110 = TreeView1.SelectedNode.Parent.Text
@@ -679,9 +691,9 @@ Public Class MainForm
         ConnectToAutocad()
 
         Try
-            ' CInt parses with the current culture and rounds to a whole number, so a fractional
-            ' height is lost before it is written.
-            dblTextHoehe = CInt(frmSettings.txtHoehe.Text)
+            ' CDbl parses with the current culture and keeps a fractional height, as the settings
+            ' dialog does.
+            dblTextHoehe = CDbl(frmSettings.txtHoehe.Text)
         Catch ex As Exception
             If strLanguage = "ENGLISH" Then
                 MsgBox("Wrong textheight for attributes in settings found")
@@ -864,6 +876,8 @@ Public Class MainForm
                         Else
                             flagError = True
                         End If
+                    Else
+                        flagError = True
                     End If
                 End If
             Else
@@ -915,8 +929,12 @@ Public Class MainForm
                                 Else
                                     flagError = True
                                 End If
+                            Else
+                                flagError = True
                             End If
                         End If
+                    Else
+                        flagError = True
                     End If
                 End If
             Else
@@ -1173,9 +1191,19 @@ Public Class MainForm
         Dim totalString As String
 
 
-        ' Parent is read before any level check, so a node below the root must be selected.
+        ' After File > Close no node is selected, and there is nothing to view.
+        If TreeView1.SelectedNode Is Nothing Then
+            If strLanguage = "ENGLISH" Then
+                MsgBox("Attention: no unique part in the tree selected !")
+            Else
+                MsgBox("Achtung:  es wurde kein eindeutiges Teil im Baum ausgewählt !")
+            End If
+            Exit Sub
+        End If
+
+        ' A top node has no parent; the level check below reports it.
         selNode = TreeView1.SelectedNode.ToolTipText
-        selNodeParent = TreeView1.SelectedNode.Parent.Text
+        If TreeView1.SelectedNode.Level > 0 Then selNodeParent = TreeView1.SelectedNode.Parent.Text
 
         ' Dots become underscores. At level 2 the tooltip is the picture name, so b_AB_C.jpg
         ' becomes b_AB_C_jpg and the file looked for is b_AB_C_jpg.dwf.
@@ -1247,9 +1275,9 @@ Public Class MainForm
                 End If
             End If
             If CheckForFile(totalString) Then
-                ' The viewer program is opened with the DWF path as its parameter; 1 shows the
-                ' window normally.
-                ShellExecute(0, "Open", availableFileName, totalString, "", 1)
+                ' The viewer program is opened with the DWF path, quoted for blanks in it, as its
+                ' parameter; 1 shows the window normally.
+                ShellExecute(0, "Open", availableFileName, """" & totalString & """", "", 1)
             Else
                 If strLanguage = "ENGLISH" Then
                     MsgBox("No DWF-File found ! " & totalString)
@@ -1272,7 +1300,7 @@ Public Class MainForm
                 End If
             End If
             If CheckForFile(totalString) Then
-                ShellExecute(0, "Open", availableFileName, totalString, "", 1)
+                ShellExecute(0, "Open", availableFileName, """" & totalString & """", "", 1)
             Else
                 If strLanguage = "ENGLISH" Then
                     MsgBox("No DWF-File found ! ")

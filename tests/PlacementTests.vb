@@ -81,17 +81,22 @@ Public Class PlacementTests
     <Fact>
     Sub PlacingRefusesANodeThatIsNoPartAndATextHeightThatIsNoNumber()
         StartProgram()
-        Assert.Equal({"Achtung:  es wurde kein eindeutiges Teil ausgewählt !" & vbCr & vbCr & "Dazu muß im Baum immer ein Knoten der untersten Ebene (Abmessungen) gewählt werden !"},
-                     Messages(Sub()
-                                  Main.TreeView1.SelectedNode = Main.TreeView1.Nodes(0).Nodes(0)
-                                  Main.cmdLeft.PerformClick()
-                              End Sub))
+        Const NoPart = "Achtung:  es wurde kein eindeutiges Teil ausgewählt !" & vbCr & vbCr & "Dazu muß im Baum immer ein Knoten der untersten Ebene (Abmessungen) gewählt werden !"
+        Assert.Equal({NoPart}, Messages(Sub()
+                                            Main.TreeView1.SelectedNode = Main.TreeView1.Nodes(0).Nodes(0)
+                                            Main.cmdLeft.PerformClick()
+                                        End Sub))
         Assert.Equal({"Falsche Texthöhen-Angabe für Attribute im Einstellungsdialog"},
                      Place("AutoCAD.Application", Sub()
                                                       Settings.txtHoehe.Text = "hoch"
                                                       Main.cmdRight.PerformClick()
                                                   End Sub))
         Assert.False(IO.File.Exists(SelectionFile))
+        Assert.Equal({NoPart}, Messages(Sub()
+                                            Main.TreeView1.SelectedNode = Main.TreeView1.Nodes(0)
+                                            Main.CloseToolStripMenuItem.PerformClick()
+                                            Main.cmd3D.PerformClick()
+                                        End Sub))
     End Sub
 
     <Fact>

@@ -6,7 +6,11 @@ Public Class StartTests
 
     <Fact>
     Sub StartFillsTheTreeFromTheCatalogueBesideTheProgram()
-        Assert.Equal({hostParameterMessage}, StartProgram())
+        ' Held open here for reading only, the catalogue can be read but not written, as a
+        ' write-protected one.
+        Using reader As New IO.FileStream(IO.Path.Combine(AppPath, "CAD", "CAD_DATABASE.xml"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+            Assert.Equal({hostParameterMessage}, StartProgram())
+        End Using
         Messages(Sub()
                      ' A second e100 restarts its e110 children and a second e110 its e700 children;
                      ' dots in an ID become "_"; the umlauts come from the code page 1252 file.

@@ -70,6 +70,28 @@ Public Class TreeTests
     End Sub
 
     <Fact>
+    Sub FileOpenLoadsTheChosenCatalogueAndSurvivesFilesWithoutTopEntry()
+        StartProgram()
+        Dim withoutTop = IO.Path.GetFullPath("without-top.xml")
+        IO.File.WriteAllText(withoutTop, "<e100 ID=""GA.1"">;1;0;Gehäuse;" & vbCrLf)
+        FileToOpen = withoutTop
+        Assert.StartsWith("Fehler: ", Messages(Sub() Main.OpenToolStripMenuItem.PerformClick()).Last())
+        IO.File.WriteAllText(withoutTop, "")
+        FileToOpen = withoutTop
+        Assert.Equal({"Open"}, Messages(Sub() Main.OpenToolStripMenuItem.PerformClick()))
+        Messages(Sub() Assert.Equal(0, Main.TreeView1.Nodes.Count))
+        Dim catalogue = IO.Path.Combine(AppPath, "CAD", "CAD_DATABASE.xml")
+        FileToOpen = catalogue
+        Assert.Equal({"Open"}, Messages(Sub() Main.OpenToolStripMenuItem.PerformClick()))
+        Messages(Sub()
+                     Assert.Equal(catalogue, Main.ToolStripTextBox1.Text)
+                     Assert.Same(Main.TreeView1.Nodes(0), Main.TreeView1.SelectedNode)
+                     ' Only a tree whose update ended shows the nodes.
+                     Assert.True(Main.TreeView1.Nodes(0).Nodes(1).IsVisible)
+                 End Sub)
+    End Sub
+
+    <Fact>
     Sub FileOpenCancelledSaysSoAndKeepsTheTree()
         StartProgram()
         Assert.Equal("Kein XML-File gewählt ! ", Messages(Sub() Main.OpenToolStripMenuItem.PerformClick()).Last())

@@ -16,6 +16,8 @@ Module Ui
     Public ReadOnly AppPath As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
     ''' <summary>What the code, the CAD stand-ins included, wrote to standard output in the last Messages call.</summary>
     Public Output As String
+    ''' <summary>The file that the next file dialog opens; while it is Nothing, a file dialog is cancelled.</summary>
+    Public FileToOpen As String
 
     Private invoker As Control
     Private shown As New List(Of String)
@@ -108,7 +110,14 @@ Module Ui
         For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
             Dim text = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             shown.Add(If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog))))
-            dialog.Close()
+            Dim openButton = dialog.Controls.OfType(Of Button)().FirstOrDefault(Function(button) button.Text = "Open")
+            If FileToOpen IsNot Nothing AndAlso openButton IsNot Nothing Then
+                dialog.Controls.OfType(Of ComboBox)().First(Function(box) box.DropDownStyle = ComboBoxStyle.DropDown).Text = FileToOpen
+                FileToOpen = Nothing
+                openButton.PerformClick()
+            Else
+                dialog.Close()
+            End If
         Next
     End Sub
 

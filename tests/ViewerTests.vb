@@ -38,6 +38,12 @@ Public Class ViewerTests
         PutBesideProgram("DWF/GAK_050.dwf")
         Assert.Equal(AppPath & "/DWF/GAK_050.dwf", ViewedFile(AddressOf Part))
         Messages(Sub() Assert.True(Main.Visible))
+        ' Installed in a folder whose name has a blank, the viewer still gets the whole path.
+        Dim programFolder = IO.Path.GetFullPath("Telrovo CAD")
+        IO.Directory.CreateDirectory(programFolder & "/DWF")
+        IO.File.WriteAllText(programFolder & "/DWF/GAK_050.dwf", "")
+        Messages(Sub() Main.strAppPath = programFolder)
+        Assert.Equal(programFolder & "/DWF/GAK_050.dwf", ViewedFile(AddressOf Part))
     End Sub
 
     <Fact>
@@ -63,7 +69,7 @@ Public Class ViewerTests
     End Sub
 
     <Fact>
-    Sub ViewerReportsAMissingViewerAndAMissingDwfFile()
+    Sub ViewerReportsAMissingViewerAMissingDwfFileAndNoPart()
         StartProgram()
         Assert.Equal({"Viewer-Programm nicht gefunden !" & vbCr & vbCr & "Bitte unter EINSTELLUNGEN den Viewer-Pfad eintragen !"},
                      Messages(Sub()
@@ -74,6 +80,15 @@ Public Class ViewerTests
         SetViewer()
         Assert.Equal({"Kein DWF-File gefunden ! c:\temp\dummy.dwf"}, Messages(Sub() Main.Button1.PerformClick()))
         Assert.False(IO.File.Exists(viewerOutput))
+        Const NoPart = "Achtung:  es wurde kein eindeutiges Teil im Baum ausgewählt !"
+        Assert.Equal({NoPart}, Messages(Sub()
+                                            Main.TreeView1.SelectedNode = Main.TreeView1.Nodes(0)
+                                            Main.Button1.PerformClick()
+                                        End Sub))
+        Assert.Equal({NoPart}, Messages(Sub()
+                                            Main.CloseToolStripMenuItem.PerformClick()
+                                            Main.Button1.PerformClick()
+                                        End Sub))
     End Sub
 
 End Class
