@@ -43,9 +43,9 @@ Public Class MainForm
     Public isMicrostationRunning As Boolean
     Private Const SWP_NOMOVE = 2
     Private Const SWP_NOSIZE = 1
-    Private Const SWP_FLAGS = 3 'SWP_NOMOVE Or SWP_NOSIZE
+    Private Const SWP_FLAGS = SWP_NOMOVE Or SWP_NOSIZE
     Private Const HWND_NOTOPMOST = -2
-    Private Const HWND_NOT = 0
+    Private Const HWND_TOP = 0
 
     Private Declare Function FindWindow Lib "user32" Alias "FindWindowA" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpClassName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpWindowName As String) As IntPtr
     Private Declare Function SetWindowPos Lib "user32" Alias "SetWindowPos" (ByVal hWnd As IntPtr, ByVal hWndInsertAfter As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Boolean
@@ -605,9 +605,9 @@ Public Class MainForm
             ' title; both lookups match the window by its title.
             className = MsApp.Caption
             hwnd = FindWindow(windowName, className)
-            ' hWndInsertAfter 0 raises the window to the top. SWP_FLAGS keeps its position and
-            ' size, so all 0 coordinates are ignored.
-            SetWindowPos(hwnd, 0, 0, 0, 0, 0, SWP_FLAGS)
+            ' HWND_TOP raises the window to the top. SWP_FLAGS keeps its position and size, so all
+            ' 0 coordinates are ignored.
+            SetWindowPos(hwnd, HWND_TOP, 0, 0, 0, 0, SWP_FLAGS)
             Try
                 MsApp.CadInputQueue.SendKeyin("VBA RUN [TelrovoMSImport]Modul1.Start")
             Catch ex As Exception
@@ -626,7 +626,7 @@ Public Class MainForm
             windowName = vbNullString
             className = AcadApp.Caption
             hwnd = FindWindow(windowName, className)
-            SetWindowPos(hwnd, 0, 0, 0, 0, 0, SWP_FLAGS)
+            SetWindowPos(hwnd, HWND_TOP, 0, 0, 0, 0, SWP_FLAGS)
             Try
                 ' The macro project is chosen by the bitness of the operating system.
                 If Environment.Is64BitOperatingSystem Then
