@@ -600,11 +600,9 @@ Public Class MainForm
             flagCheck = SetActiveWindow(hwnd)
             '"MIcrostation active geht  nicht zuverlässig"
             ' Microstation auch immer weit oben stellen !
-            windowName = vbNullString
-            ' Despite the variable name, the caption is passed as the second argument, the window
-            ' title; both lookups match the window by its title.
-            className = MsApp.Caption
-            hwnd = FindWindow(windowName, className)
+            className = vbNullString
+            windowName = MsApp.Caption
+            hwnd = FindWindow(className, windowName)
             ' HWND_TOP raises the window to the top. SWP_FLAGS keeps its position and size, so all
             ' 0 coordinates are ignored.
             SetWindowPos(hwnd, HWND_TOP, 0, 0, 0, 0, SWP_FLAGS)
@@ -617,15 +615,15 @@ Public Class MainForm
             End Try
 
         Else
-            windowName = vbNullString
-            className = AcadApp.Caption
-            hwnd = FindWindow(windowName, className)
+            className = vbNullString
+            windowName = AcadApp.Caption
+            hwnd = FindWindow(className, windowName)
             flagCheck = SetActiveWindow(hwnd)
             'MIcrostation active geht  nicht zuverlässig
             ' Acad auch immer weit oben stellen !
-            windowName = vbNullString
-            className = AcadApp.Caption
-            hwnd = FindWindow(windowName, className)
+            className = vbNullString
+            windowName = AcadApp.Caption
+            hwnd = FindWindow(className, windowName)
             SetWindowPos(hwnd, HWND_TOP, 0, 0, 0, 0, SWP_FLAGS)
             Try
                 ' The macro project is chosen by the bitness of the operating system.
