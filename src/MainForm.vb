@@ -333,7 +333,6 @@ Public Class MainForm
 
     Private Function OpenFile() As System.IO.FileStream
         Dim OFD As New OpenFileDialog
-        Dim strFname As String
 
         OFD.ShowReadOnly = True
         OFD.ReadOnlyChecked = True
@@ -347,8 +346,7 @@ Public Class MainForm
             If OFD.ReadOnlyChecked Then
                 Return OFD.OpenFile()
             Else
-                strFname = OFD.FileName
-                Return New System.IO.FileStream(strFname, IO.FileMode.Open, IO.FileAccess.ReadWrite)
+                Return New System.IO.FileStream(OFD.FileName, IO.FileMode.Open, IO.FileAccess.ReadWrite)
             End If
         Else : Return Nothing
         End If
@@ -590,14 +588,13 @@ Public Class MainForm
         Dim hwnd As IntPtr
         Dim windowName As String
         Dim className As String
-        Dim flagCheck As Boolean
 
         'Acad dominant schalten um DVB Fenster zum Schluß im Vordergrund zu sehen 
         If isMicrostationRunning Then
             className = vbNullString
             windowName = MsApp.Caption
             hwnd = FindWindow(className, windowName)
-            flagCheck = SetActiveWindow(hwnd)
+            SetActiveWindow(hwnd)
             '"MIcrostation active geht  nicht zuverlässig"
             ' Microstation auch immer weit oben stellen !
             className = vbNullString
@@ -618,7 +615,7 @@ Public Class MainForm
             className = vbNullString
             windowName = AcadApp.Caption
             hwnd = FindWindow(className, windowName)
-            flagCheck = SetActiveWindow(hwnd)
+            SetActiveWindow(hwnd)
             'MIcrostation active geht  nicht zuverlässig
             ' Acad auch immer weit oben stellen !
             className = vbNullString
@@ -956,7 +953,6 @@ Public Class MainForm
     Private Sub readLastSelectFile()
         Dim sr As StreamReader
         Dim sline As String
-        Dim Ltype As String
 
         Try
             sr = New StreamReader("C:\Temp\TelrovoSelection.txt", System.Text.Encoding.GetEncoding(1252))
@@ -996,8 +992,7 @@ Public Class MainForm
                     frmSettings.rbNull.Checked = True
                 End If
                 If Mid(sline, 1, 17) = "LtypeInvisible2D=" Then
-                    Ltype = Mid(sline, 18)
-                    frmSettings.ComboBoxLtype.SelectedItem = Ltype
+                    frmSettings.ComboBoxLtype.SelectedItem = Mid(sline, 18)
                     frmSettings.rbNull.Checked = True
                     Err.Clear()
                 End If
@@ -1012,8 +1007,7 @@ Public Class MainForm
                     frmSettings.rbSymNull.Checked = True
                 End If
                 If Mid(sline, 1, 16) = "LtypeSymbolic2D=" Then
-                    Ltype = Mid(sline, 17)
-                    frmSettings.ComboBoxSymLtype.SelectedItem = Ltype
+                    frmSettings.ComboBoxSymLtype.SelectedItem = Mid(sline, 17)
                     frmSettings.rbSymNull.Checked = True
                     Err.Clear()
                 End If

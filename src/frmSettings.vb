@@ -79,7 +79,7 @@ Public Class frmSettings
             End If
             myWriter.WriteLine("AppPath=" & My.Application.Info.DirectoryPath)
             If dHoehe > 0 Then
-                myWriter.WriteLine("AtrHeight=" & CStr(dHoehe))
+                myWriter.WriteLine("AtrHeight=" & dHoehe)
             Else
                 myWriter.WriteLine("AtrHeight=90")
             End If
@@ -116,7 +116,7 @@ Public Class frmSettings
             End If
             myWriter.WriteLine("Viewer=" & txtViewer.Text)
             ' Takes the current culture's decimal separator from a formatted 1.1 ("1,1" gives ",",
-            ' "1.1" gives "."), matching how CStr wrote AtrHeight above, e.g. 2.5 as "2,5".
+            ' "1.1" gives "."), matching how AtrHeight was written above, e.g. 2.5 as "2,5".
             Dezimal = Mid(Format(1.1, "0.0"), 2, 1)
             myWriter.WriteLine("Dezimaltrennzeichen=" & Dezimal)
             myWriter.Close()
