@@ -1179,8 +1179,8 @@ Public Class MainForm
         Dim selNodeParent As String
         Dim i As Integer
         Dim checkAvailableFile As Boolean
-        Dim availableFileName As String
-        Dim totalString As String
+        Dim viewerFileName As String
+        Dim dwfFileName As String
 
 
         ' After File > Close no node is selected, and there is nothing to view.
@@ -1215,13 +1215,13 @@ Public Class MainForm
         hwnd = GetDesktopWindow()
         ' This path is replaced only when a candidate exists; the final CheckForFile decides
         ' whether the viewer starts.
-        totalString = "c:\temp\dummy.dwf"
-        availableFileName = frmSettings.txtViewer.Text
+        dwfFileName = "c:\temp\dummy.dwf"
+        viewerFileName = frmSettings.txtViewer.Text
 
-        If availableFileName = "" Then
+        If viewerFileName = "" Then
             checkAvailableFile = False
         Else
-            checkAvailableFile = CheckForFile(availableFileName)
+            checkAvailableFile = CheckForFile(viewerFileName)
             If checkAvailableFile Then
 
             Else
@@ -1246,35 +1246,35 @@ Public Class MainForm
             ' wins.
             If CheckForFile(strAppPath & "\DWF\" & selNode & ".dwf") Then
                 checkAvailableFile = True
-                totalString = strAppPath & "\DWF\" & selNode & ".dwf"
+                dwfFileName = strAppPath & "\DWF\" & selNode & ".dwf"
             End If
             If checkAvailableFile = False Then
                 If CheckForFile(strAppPath & "\DWF\" & selNodeParent & ".dwf") Then
                     checkAvailableFile = True
-                    totalString = strAppPath & "\DWF\" & selNodeParent & ".dwf"
+                    dwfFileName = strAppPath & "\DWF\" & selNodeParent & ".dwf"
                 End If
             End If
             If checkAvailableFile = False Then
                 If CheckForFile(strAppPath & "\" & selNode & ".dwf") Then
                     checkAvailableFile = True
-                    totalString = strAppPath & "\" & selNode & ".dwf"
+                    dwfFileName = strAppPath & "\" & selNode & ".dwf"
                 End If
             End If
             If checkAvailableFile = False Then
                 If CheckForFile(strAppPath & "\" & selNodeParent & ".dwf") Then
                     checkAvailableFile = True
-                    totalString = strAppPath & "\" & selNodeParent & ".dwf"
+                    dwfFileName = strAppPath & "\" & selNodeParent & ".dwf"
                 End If
             End If
-            If CheckForFile(totalString) Then
+            If CheckForFile(dwfFileName) Then
                 ' The viewer program is opened with the DWF path, quoted for blanks in it, as its
                 ' parameter; 1 shows the window normally.
-                ShellExecute(0, "Open", availableFileName, """" & totalString & """", "", 1)
+                ShellExecute(0, "Open", viewerFileName, """" & dwfFileName & """", "", 1)
             Else
                 If strLanguage = "ENGLISH" Then
-                    MsgBox("No DWF-File found ! " & totalString)
+                    MsgBox("No DWF-File found ! " & dwfFileName)
                 Else
-                    MsgBox("Kein DWF-File gefunden ! " & totalString)
+                    MsgBox("Kein DWF-File gefunden ! " & dwfFileName)
                 End If
             End If
         End If
@@ -1283,16 +1283,16 @@ Public Class MainForm
             checkAvailableFile = False
             If CheckForFile(strAppPath & "\DWF\" & selNode & ".dwf") Then
                 checkAvailableFile = True
-                totalString = strAppPath & "\DWF\" & selNode & ".dwf"
+                dwfFileName = strAppPath & "\DWF\" & selNode & ".dwf"
             End If
             If checkAvailableFile = False Then
                 If CheckForFile(strAppPath & "\" & selNode & ".dwf") Then
                     checkAvailableFile = True
-                    totalString = strAppPath & "\" & selNode & ".dwf"
+                    dwfFileName = strAppPath & "\" & selNode & ".dwf"
                 End If
             End If
-            If CheckForFile(totalString) Then
-                ShellExecute(0, "Open", availableFileName, """" & totalString & """", "", 1)
+            If CheckForFile(dwfFileName) Then
+                ShellExecute(0, "Open", viewerFileName, """" & dwfFileName & """", "", 1)
             Else
                 If strLanguage = "ENGLISH" Then
                     MsgBox("No DWF-File found ! ")
