@@ -57,11 +57,11 @@ Public Class MainForm
     ''' </summary>
     Private Function CheckForFile(ByVal strName As String) As Boolean
         'Prüfen ob eine Datei existiert
-        Dim ImageFileInfo As System.IO.FileInfo
+        Dim fileToCheck As System.IO.FileInfo
         CheckForFile = False
         If strName <> "" Then
-            ImageFileInfo = New System.IO.FileInfo(strName)
-            If ImageFileInfo.Exists Then
+            fileToCheck = New System.IO.FileInfo(strName)
+            If fileToCheck.Exists Then
                 CheckForFile = True
             End If
         End If
