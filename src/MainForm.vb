@@ -363,7 +363,7 @@ Public Class MainForm
 
     Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim str1() As String
+        Dim parameterParts() As String
         Dim strParameter As String
         Dim regKey As Microsoft.Win32.RegistryKey
         Dim regPath As String
@@ -374,9 +374,9 @@ Public Class MainForm
         strParameter = Command()
         ' The command line is split at ",". Part 0 is the catalogue path and part 1 the language.
         ' Microsoft.VisualBasic.Split returns one empty element for an empty command line, so
-        ' str1(0) always exists.
-        str1 = Split(strParameter, ",", -1)
-        strXMLFile = str1(0)
+        ' parameterParts(0) always exists.
+        parameterParts = Split(strParameter, ",", -1)
+        strXMLFile = parameterParts(0)
         If strXMLFile <> "" Then
             If Microsoft.VisualBasic.Left(strXMLFile, 1) = """" Then strXMLFile = Mid(strXMLFile, 2)
             If Microsoft.VisualBasic.Right(strXMLFile, 1) = """" Then strXMLFile = Mid(strXMLFile, 1, Len(strXMLFile) - 1)
@@ -387,15 +387,15 @@ Public Class MainForm
         End If
 
         strLanguage = "DEUTSCH"
-        If UBound(str1) > 0 Then
-            If str1(1) <> "" Then
-                If Microsoft.VisualBasic.Left(str1(1), 1) = " " Then str1(1) = Mid(str1(1), 2)
-                If Microsoft.VisualBasic.Left(str1(1), 1) = """" Then str1(1) = Mid(str1(1), 2)
-                If Microsoft.VisualBasic.Right(str1(1), 1) = """" Then str1(1) = Mid(str1(1), 1, Len(str1(1)) - 1)
+        If UBound(parameterParts) > 0 Then
+            If parameterParts(1) <> "" Then
+                If Microsoft.VisualBasic.Left(parameterParts(1), 1) = " " Then parameterParts(1) = Mid(parameterParts(1), 2)
+                If Microsoft.VisualBasic.Left(parameterParts(1), 1) = """" Then parameterParts(1) = Mid(parameterParts(1), 2)
+                If Microsoft.VisualBasic.Right(parameterParts(1), 1) = """" Then parameterParts(1) = Mid(parameterParts(1), 1, Len(parameterParts(1)) - 1)
             End If
 
             ' Only E or e switches to English; anything else keeps the German default set above.
-            If str1(1) = "E" Or str1(1) = " E" Or str1(1) = "e" Or str1(1) = " e" Then
+            If parameterParts(1) = "E" Or parameterParts(1) = " E" Or parameterParts(1) = "e" Or parameterParts(1) = " e" Then
                 SetEnglishLanguage()
             End If
         End If
